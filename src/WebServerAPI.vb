@@ -28,12 +28,14 @@ Public Class WebServerAPI
 
             Dim httpthread As Thread
             httpthread = New Thread(AddressOf wsserver.ProcessThread)
+            httpthread.IsBackground = True
             httpthread.Start()
 
 
         Catch ex As Exception
             MsgBox(ex.StackTrace.ToString)
         End Try
+        Application.Run(Form1)
 
     End Sub
 End Class
