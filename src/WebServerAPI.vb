@@ -33,7 +33,7 @@ Public Class WebServerAPI
 
 
         Catch ex As Exception
-            MsgBox(ex.StackTrace.ToString)
+            MsgBox(ex.ToString)
         End Try
         Application.Run(Form1)
 
